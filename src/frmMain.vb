@@ -34,8 +34,9 @@ Public Class frmMain
             Exit Sub
         End If
 
-        'MESSAGE IS TOO SHORT FOR A VALID PACKET
-        If Len(txtRawKiss.Text) <= 6 Then
+        'MESSAGE IS TOO SHORT FOR A VALID PACKET, OR HAS NO CHR(240) AFTER THE TWO ADDRESSES (POSITIONS
+        '2 TO 15) AND THE CONTROL BYTE: THE PATH SCAN BELOW ENDS ONLY AT THAT CHR(240).
+        If InStr(16, txtRawKiss.Text, Chr(240)) <= 16 Then
             MsgBox("Data is not a valid packet!")
             Exit Sub
         End If
@@ -92,7 +93,7 @@ Public Class frmMain
         Loop Until (tmpChar = Chr(240))
         PathStr = ProcessPath(PacketAddress)
         'Process the message area:
-        SSIDint = InStr(StrRaw, Chr(240))
+        SSIDint = InStr(16, StrRaw, Chr(240))
         PacketOut = Mid(StrRaw, SSIDint + 1, PacketLen)
 
 
@@ -321,9 +322,9 @@ Public Class frmMain
         ' cmdAnalyze, so only whole seven-byte digipeater entries should remain. Example: two
         ' digipeaters give 16 characters, 14 after trimming, so DigiBit is 2.
         FiltPath = Mid(strRawKissPath, 1, Len(strRawKissPath) - 2)
-        ' Assigning to an Integer rounds the quotient, so a length that is not a multiple of seven
-        ' still gives a count. Example: 10 / 7 rounds to 1.
-        DigiBit = Len(FiltPath) / 7
+        ' Integer division drops an incomplete entry at the end, so a length that is not a multiple of
+        ' seven still gives a count. Example: 10 \ 7 is 1.
+        DigiBit = Len(FiltPath) \ 7
         For i = 1 To DigiBit Step 1
             tmpString = ""
             ' j steps 1, 8, 15 to the six callsign characters of each seven-byte entry. k steps 7,

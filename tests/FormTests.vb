@@ -61,11 +61,12 @@ Public Class FormTests
                                     Next
                                 End Sub
         closer.Start()
-        For Each frame In {"", "123456"}
+        For Each frame In {"", "123456", "ABCDEFGHIJ", "hello this is plain text",
+                           Chr(192) & Address("APRS", &H60) & Address("N0CALL", &H62) & Chr(240) & Chr(240) & "hi"}
             Analyze(f, frame)
         Next
         closer.Stop()
-        Assert.Equal(2, boxesClosed)
+        Assert.Equal(5, boxesClosed)
         Assert.Equal("before", f.Controls("txtPacketLen").Text)
         Assert.Equal({"before"}, CType(f.Controls("lstBreakdown"), ListBox).Items.Cast(Of String)())
         f.Close()
@@ -94,8 +95,11 @@ Public Class FormTests
     <Fact>
     Public Sub BranchesTheJobsLeaveOut()
         Dim f = Shown()
-        Analyze(f, Chr(192) & Address("APRS", &H60) & Address("N0CALL", &H63) & Chr(3) & Chr(240) & "hi")
-        Assert.Equal("N0CALL-1>APRS:hi", f.Controls("txtConvertedPacket").Text)
+        Analyze(f, Chr(192) & Address("APRS", &HF0) & Address("N0CALL", &H63) & Chr(3) & Chr(240) & "hi")
+        Assert.Equal("N0CALL-1>APRS-8:hi", f.Controls("txtConvertedPacket").Text)
+        ' Without its KISS byte the digipeater entry is cut short and is dropped.
+        Analyze(f, Address("APRS", &H60) & Address("N0CALL", &H62) & Address("WIDE1", &HE3) & Chr(3) & Chr(240) & "hi")
+        Assert.EndsWith(":hi", f.Controls("txtConvertedPacket").Text)
         Assert.Equal("NO MATCH0000", f.Hex2Bin("G0"))
         Assert.Equal("0101NO MATCH", f.Hex2Bin("5"))
         f.Close()
