@@ -4,27 +4,25 @@ Public Class frmMain
         Dim x As Integer
         Dim AsciiVal As Integer
         Dim AsciiShiftedVal As Integer
-        Dim Loop1_t As String = "" 'This array will hold the ASCII raw values
-        Dim Loop2_t As String = "" 'This array will hold the ASCII shifted values
-        Dim Loop2_t_hex As String = ""
-        Dim Loop3_t_Left As String = ""
-        Dim Loop3_t_Right As String = ""
+        Dim AsciiRawValues As String = "" 'This string will hold the ASCII raw values
+        Dim AsciiShiftedValues As String = "" 'This string will hold the ASCII shifted values
+        Dim HexValues As String = ""
+        Dim AsciiShiftedString As String = ""
+        Dim AsciiShiftedChar As String = ""
         Dim StrRaw As String 'Variable for string operation, character by character.
         Dim PacketOut As String = ""
         Dim DestinationCallsignStr As String = ""
         Dim DestinationSSIDStr As String = ""
         Dim SourceCallsignStr As String = ""
         Dim SourceSSIDStr As String = ""
-        Dim SourceCallsignAsciiArray As String = ""
-        Dim SourceSSIDArray As String = ""
         Dim AsciiValHex As String = ""
-        Dim SSIDint As Integer = 0
+        Dim PathEnd As Integer = 0
         Dim StrChar As String
         Dim PathStr As String = ""
         Dim DeStrChar As String = ""
         Dim idxDe As Integer = 0
-        Dim tmpDigi As String = ""
-        Dim ControlChar As Integer = 0
+        Dim StrippedPayload As String = ""
+        Dim ScanPosition As Integer = 0
         Dim tmpChar As String = ""
         Dim PacketLen As Integer
         Dim PacketAddress As String = ""
@@ -52,22 +50,22 @@ Public Class frmMain
         For x = 1 To PacketLen Step 1
             StrChar = Mid(StrRaw, x, 1) 'Get the next character in the string.
             AsciiVal = Asc(StrChar) 'Get the ASCII Integer value of the character.
-            Loop1_t = Loop1_t & " " & Str(AsciiVal)
+            AsciiRawValues = AsciiRawValues & " " & Str(AsciiVal)
             ' Dividing with "/" gives a Double, which is rounded half to even when stored in the
             ' Integer. Example: 156 gives 78, the code for "N", while 135 and 137 both give 68.
             AsciiShiftedVal = Asc(StrChar) / 2
-            Loop2_t = Loop2_t & " " & Str(AsciiShiftedVal)
+            AsciiShiftedValues = AsciiShiftedValues & " " & Str(AsciiShiftedVal)
             AsciiValHex = Hex(AsciiVal)
-            Loop2_t_hex = Loop2_t_hex & " " & AsciiValHex
+            HexValues = HexValues & " " & AsciiValHex
             ' Only address bytes become readable this way. Payload bytes come out halved.
-            Loop3_t_Right = Chr(AsciiShiftedVal)
-            Loop3_t_Left = Loop3_t_Left & Loop3_t_Right
-            lstAnalyze.Items.Add(StrChar & vbTab & AsciiValHex & vbTab & AsciiVal & vbTab & AsciiShiftedVal & vbTab & Loop3_t_Right)
+            AsciiShiftedChar = Chr(AsciiShiftedVal)
+            AsciiShiftedString = AsciiShiftedString & AsciiShiftedChar
+            lstAnalyze.Items.Add(StrChar & vbTab & AsciiValHex & vbTab & AsciiVal & vbTab & AsciiShiftedVal & vbTab & AsciiShiftedChar)
         Next x
-        txtHex.Text = Trim(Loop2_t_hex)
-        txtAsciiRawValue.Text = Trim(Loop1_t)
-        txtAsciiShiftedValue.Text = Trim(Loop2_t)
-        txtAsciiShiftedString.Text = Loop3_t_Left
+        txtHex.Text = Trim(HexValues)
+        txtAsciiRawValue.Text = Trim(AsciiRawValues)
+        txtAsciiShiftedValue.Text = Trim(AsciiShiftedValues)
+        txtAsciiShiftedString.Text = AsciiShiftedString
         ' END THE ANALYSIS AND PRINT THE FINAL PACKET.
         'NOW BREAK THE PACKET DOWN INTO ITS COMPONENTS:
         'BREAK DOWN THE FIRST 6 CHARACTERS INTO THE DESTINATION CALLSIGN:
@@ -75,26 +73,26 @@ Public Class frmMain
         'Break down the next character into the Destination SSID containing Control Bits
         DestinationSSIDStr = ProcessSSID(Mid(StrRaw, 8, 1))
         'Break down the next 6 characters into the source call sign.
-        SourceCallsignAsciiArray = ProcessCallsign(Mid(StrRaw, 9, 6))
-        SourceSSIDArray = ProcessSSID(Mid(StrRaw, 15, 1))
-        lstBreakdown.Items.Add("SOURCE CALLSIGN: " + vbTab + SourceCallsignAsciiArray)
-        lstBreakdown.Items.Add("SOURCE SSID: " + vbTab + vbTab + SourceSSIDArray)
+        SourceCallsignStr = ProcessCallsign(Mid(StrRaw, 9, 6))
+        SourceSSIDStr = ProcessSSID(Mid(StrRaw, 15, 1))
+        lstBreakdown.Items.Add("SOURCE CALLSIGN: " + vbTab + SourceCallsignStr)
+        lstBreakdown.Items.Add("SOURCE SSID: " + vbTab + vbTab + SourceSSIDStr)
         lstBreakdown.Items.Add("DESTINATION CALLSIGN: " + vbTab + DestinationCallsignStr)
         lstBreakdown.Items.Add("DESTINATION SSID: " + vbTab + DestinationSSIDStr)
         'Check the path:
-        ControlChar = 15
+        ScanPosition = 15
         ' Starts after the source SSID at position 15 and collects every character up to and
         ' including the first Chr(240). PacketAddress therefore holds the digipeater entries
         ' followed by the control byte and that Chr(240).
         Do
-            ControlChar = ControlChar + 1
-            tmpChar = Mid(StrRaw, ControlChar, 1)
+            ScanPosition = ScanPosition + 1
+            tmpChar = Mid(StrRaw, ScanPosition, 1)
             PacketAddress = PacketAddress & tmpChar
         Loop Until (tmpChar = Chr(240))
         PathStr = ProcessPath(PacketAddress)
         'Process the message area:
-        SSIDint = InStr(16, StrRaw, Chr(240))
-        PacketOut = Mid(StrRaw, SSIDint + 1, PacketLen)
+        PathEnd = InStr(16, StrRaw, Chr(240))
+        PacketOut = Mid(StrRaw, PathEnd + 1, PacketLen)
 
 
         'Strip any instances of the KISS frame end character out of the packet before printing it:
@@ -105,14 +103,14 @@ Public Class frmMain
                 'Kill the character by not adding it to the stream:
                 Continue For ' This is essentially a "goto" by a different name.
             End If
-            tmpDigi = tmpDigi & DeStrChar
+            StrippedPayload = StrippedPayload & DeStrChar
             Continue For
         Next idxDe
-        PacketOut = tmpDigi
+        PacketOut = StrippedPayload
         lstBreakdown.Items.Add("PAYLOAD: " + vbTab + vbTab + PacketOut)
         ' Builds the usual text form, for example "N0CALL-1>APRS,WIDE1-1*:hello". PathStr already
         ' begins with a comma when it is not empty.
-        PacketOut = SourceCallsignAsciiArray & SourceSSIDArray & ">" & DestinationCallsignStr & DestinationSSIDStr & PathStr & ":" & PacketOut
+        PacketOut = SourceCallsignStr & SourceSSIDStr & ">" & DestinationCallsignStr & DestinationSSIDStr & PathStr & ":" & PacketOut
         txtConvertedPacket.Text = PacketOut
     End Sub
 
