@@ -210,10 +210,8 @@ Public Class frmMain
 
     Function ProcessSSID(strSSIDByte As String)
         Dim convertedIntegerSSID As Integer = 0
-        Dim CallsignSSID As Integer = 0
         Dim ConvertedHex As String = ""
-        Dim ssidRightnibble As String = ""
-        Dim ssidLeftnibble As String = ""
+        Dim ssidBits As String = ""
         Dim convertedBinary As String = ""
         Dim asciiHexSSIDOut As String = ""
 
@@ -223,8 +221,8 @@ Public Class frmMain
         ' The byte is written as eight binary digits, top bit first, so positions 4 to 7 hold the
         ' four SSID bits. Example: 0x62 gives "01100010", positions 4 to 7 are "0001", so the
         ' result is "-1". 0x60 gives "0000", so SSID 0 adds no suffix at all.
-        ssidRightnibble = Mid(convertedBinary, 4, 4)
-        Select Case ssidRightnibble
+        ssidBits = Mid(convertedBinary, 4, 4)
+        Select Case ssidBits
             Case "0000"
                 asciiHexSSIDOut = ""
             Case "0001"
@@ -263,7 +261,6 @@ Public Class frmMain
 
     Function ProcessCallsign(strKissCallsign As String)
         Dim s As Integer = 0
-        Dim Callsign As String = ""
         Dim ConvertedCallsign As String = ""
         Dim ShiftedString As String = ""
         'Start a loop from 1 to 6, loop back and process each characte in StrRaw
@@ -309,21 +306,19 @@ Public Class frmMain
         Dim idx As Integer = 0
         Dim convertedString As String = ""
         Dim ssidTmp As String = ""
-        Dim Digistar As String = ""
         Dim tmpString As String = ""
-        Dim tmpPath As String = ""
         Dim SSIDTmpBinary As String = ""
         Dim DigipeatIndicator As Boolean = False
-        Dim DigiBit As Integer = 0
+        Dim DigiCount As Integer = 0
         PathLen = Len(strRawKissPath)
         ' The last two characters are the control byte and the Chr(240) that ended the scan in
         ' cmdAnalyze, so only whole seven-byte digipeater entries should remain. Example: two
-        ' digipeaters give 16 characters, 14 after trimming, so DigiBit is 2.
-        FiltPath = Mid(strRawKissPath, 1, Len(strRawKissPath) - 2)
+        ' digipeaters give 16 characters, 14 after trimming, so DigiCount is 2.
+        FiltPath = Mid(strRawKissPath, 1, PathLen - 2)
         ' Integer division drops an incomplete entry at the end, so a length that is not a multiple of
         ' seven still gives a count. Example: 10 \ 7 is 1.
-        DigiBit = Len(FiltPath) \ 7
-        For i = 1 To DigiBit Step 1
+        DigiCount = Len(FiltPath) \ 7
+        For i = 1 To DigiCount Step 1
             tmpString = ""
             ' j steps 1, 8, 15 to the six callsign characters of each seven-byte entry. k steps 7,
             ' 14, 21 to the SSID byte that ends it.
@@ -351,8 +346,7 @@ Public Class frmMain
             ' This code is used to process the digipeaer string itself.
             
         Next i
-        tmpPath = ProcessedPath
-        Return tmpPath
+        Return ProcessedPath
     End Function
 
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
