@@ -91,7 +91,7 @@ Public Class frmMain
         Loop Until (tmpChar = Chr(240))
         PathStr = ProcessPath(PacketAddress)
         'Process the message area:
-        PathEnd = InStr(16, StrRaw, Chr(240))
+        PathEnd = ScanPosition
         PacketOut = Mid(StrRaw, PathEnd + 1, PacketLen)
 
 
